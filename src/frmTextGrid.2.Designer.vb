@@ -1,0 +1,54 @@
+Partial Class frmTextGrid
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents mnuFile As ToolStripMenuItem
+    Friend WithEvents mnuFileOpen As ToolStripMenuItem
+    Friend WithEvents mnuFileSaveAs As ToolStripMenuItem
+    Friend WithEvents mnuFileQuit As ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents dgv As DataGridView
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents mnuEdit As ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As SaveFileDialog
+    Friend WithEvents mnuHelp As ToolStripMenuItem
+    Friend WithEvents mnuHelpAbout As ToolStripMenuItem
+    Friend WithEvents mnuCopyPaste As ToolStripMenuItem
+    Friend WithEvents mnuFont As ToolStripMenuItem
+    Friend WithEvents FontDialog1 As FontDialog
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents mnuHelpHow As ToolStripMenuItem
+    Friend WithEvents mnuFileNew As ToolStripMenuItem
+    Friend WithEvents mnuFindHighlight As ToolStripMenuItem
+    Friend WithEvents mnuView As ToolStripMenuItem
+    Friend WithEvents mnuClearBackColor As ToolStripMenuItem
+    Friend WithEvents mnuShowAll As ToolStripMenuItem
+    Friend WithEvents mnuRow As ToolStripMenuItem
+    Friend WithEvents mnuColumn As ToolStripMenuItem
+    Friend WithEvents mnuColumnWidth As ToolStripMenuItem
+    Friend WithEvents mnuColumnSum As ToolStripMenuItem
+    Friend WithEvents mnuGroupBy As ToolStripMenuItem
+    Friend WithEvents mnuFilter As ToolStripMenuItem
+    Friend WithEvents mnuReorderColumn As ToolStripMenuItem
+    Friend WithEvents mnuSort As ToolStripMenuItem
+    Friend WithEvents mnuGoLine As ToolStripMenuItem
+    Friend WithEvents mnuReadOnly As ToolStripMenuItem
+    Friend WithEvents mnuReadWrite As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents mnuInsertColumn As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents mnuColumnBulkUpdate As ToolStripMenuItem
+    Friend WithEvents mnuConvert As ToolStripMenuItem
+    Friend WithEvents mnuCSVtoPDV As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents mnuDeleteRows As ToolStripMenuItem
+    Friend WithEvents mnuDeleteColumn As ToolStripMenuItem
+    Friend WithEvents mnuFileSave As ToolStripMenuItem
+    Friend WithEvents mnuTSVtoPDV As ToolStripMenuItem
+    Friend WithEvents mnuCopyValueHeader As ToolStripMenuItem
+    Friend WithEvents mnuColAutoSize As ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmTextGrid
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AllCellsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NoneToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DisplayedCellsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents WordWrapToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutosizeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DisplayedCellsToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents RevertToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents mnuInsertID As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents mnuFilterGlobal As ToolStripMenuItem
+    Friend WithEvents mnuFindReplace As ToolStripMenuItem
+    Friend WithEvents mnuLOV As ToolStripMenuItem
+    Friend WithEvents mnuUndo As ToolStripMenuItem
+    Friend WithEvents mnuColConvNum As ToolStripMenuItem
+    Friend WithEvents mnuFileClose As ToolStripMenuItem
+    Friend WithEvents mnuColReplicate As ToolStripMenuItem
+    Friend WithEvents mnuRowDuplicate As ToolStripMenuItem
+    Friend WithEvents mnuCell As ToolStripMenuItem
+    Friend WithEvents mnuCellMark As ToolStripMenuItem
+    Friend WithEvents mnuCellCopyAbove As ToolStripMenuItem
+    Friend WithEvents mnuCellEdit As ToolStripMenuItem
+    Friend WithEvents mnuColClearSort As ToolStripMenuItem
+    Friend WithEvents GreenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OrangeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RedToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BlueToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuInsertRow As ToolStripMenuItem
+    Friend WithEvents mnuCellFormat As ToolStripMenuItem
+    Friend WithEvents mnuCellFormatBold As ToolStripMenuItem
+    Friend WithEvents mnuFileFormatLoad As ToolStripMenuItem
+    Friend WithEvents mnuFileFormatSave As ToolStripMenuItem
+    Friend WithEvents mnuCellFormatClear As ToolStripMenuItem
+    Friend WithEvents mnuSumLeft As ToolStripMenuItem
+    Friend WithEvents mnuSumAbove As ToolStripMenuItem
+    Friend WithEvents mnuPlot As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents mnuShowRowNum As ToolStripMenuItem
+    Friend WithEvents mnuLiveFilter As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents mnuFileReload As ToolStripMenuItem
+    Friend WithEvents mnuViewBestFit As ToolStripMenuItem
+    Friend WithEvents mnuViewSmartFit As ToolStripMenuItem
+    Friend WithEvents mnuViewRevertAll As ToolStripMenuItem
+    Friend WithEvents pixSave As PictureBox
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmTextGrid
+    Inherits System.Windows.Forms.Form
+
+End Class
