@@ -357,11 +357,11 @@ Partial Public Class frmTextGrid
                     ' Fields are row, column, font style and color name. "Empty" is skipped so the
                     ' cell keeps its inherited color.
                     If NewText(3) <> "Empty" Then
-                        DataGridName.Rows(NewText(0)).Cells(NewText(1)).Style.BackColor = System.Drawing.Color.FromName(NewText(3))
+                        DataGridName.Rows(NewText(0)).Cells(CInt(NewText(1))).Style.BackColor = System.Drawing.Color.FromName(NewText(3))
                     End If
                     ' Bold is the only font style restored.
                     If NewText(2) = "Bold" Then
-                        DataGridName.Rows(NewText(0)).Cells(NewText(1)).Style.Font = New System.Drawing.Font(DataGridName.Font, System.Drawing.FontStyle.Bold)
+                        DataGridName.Rows(NewText(0)).Cells(CInt(NewText(1))).Style.Font = New System.Drawing.Font(DataGridName.Font, System.Drawing.FontStyle.Bold)
                     End If
                 Loop
             End Using
