@@ -23,6 +23,9 @@ Partial Public Class frmTextGrid
         Dim buffer As String()
 
         Try
+            ' Mono's grid drops rows added to an empty bound table, so the table is filled
+            ' unbound and bound again below.
+            dgv.DataSource = Nothing
             ' Clears the old rows, filter and sort before reloading, so the previous view state is
             ' not applied to the new data.
             dt.Rows.Clear()

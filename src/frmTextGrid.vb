@@ -52,6 +52,17 @@ Partial Public Class frmTextGrid
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        AddHandler dt.Columns.CollectionChanged, AddressOf dt_ColumnsChanged
+    End Sub
+
+    ''' <summary>
+    ''' Mono's DataGridView keeps its old columns when the bound table gains or loses one, and
+    ''' binding the same table again changes nothing, so a bound grid is bound afresh on each change.
+    ''' </summary>
+    Private Sub dt_ColumnsChanged(sender As Object, e As System.ComponentModel.CollectionChangeEventArgs)
+        If dgv.DataSource Is Nothing Then Exit Sub
+        dgv.DataSource = Nothing
+        dgv.DataSource = dt
     End Sub
 
     Public Function ReadConfigSetting(ByVal Key As String) As String
