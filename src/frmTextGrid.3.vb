@@ -69,7 +69,7 @@ Partial Public Class frmTextGrid
             ' Only the second and third grid rows are sampled. A numeric value in either one
             ' right-aligns the whole column.
             For i As Integer = 1 To 2
-                If IsNumeric(dgv.Rows(i).Cells(col).Value) Then
+                If i < dgv.Rows.Count AndAlso IsNumeric(dgv.Rows(i).Cells(col).Value) Then
                     dgv.Columns(col).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 End If
             Next
