@@ -274,9 +274,10 @@ Partial Public Class frmTextGrid
     Private Sub mnuDeleteRows_Click(sender As Object, e As EventArgs) Handles mnuDeleteRows.Click
         Try
             If MessageBox.Show("Do you want to delete " & dgv.SelectedRows.Count & " row(s)?", "Confirm row delete", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                ' Removing a row from the bound grid also deletes the matching row in dt.
+                ' Deleting the row's view item deletes the matching row in dt, which the grid
+                ' follows. (Mono's Rows.Remove only drops the grid line and leaves dt as it was.)
                 For Each row As DataGridViewRow In dgv.SelectedRows
-                    dgv.Rows.Remove(row)
+                    CType(row.DataBoundItem, DataRowView).Delete()
                 Next
                 gTotal = dgv.Rows.Count - 1
                 SetContentChanged(True)
