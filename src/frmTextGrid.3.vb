@@ -404,6 +404,8 @@ Partial Public Class frmTextGrid
             FieldCount = FieldCount + 1
             Dim i As Integer = 0
             For Each row As DataGridViewRow In dgv.Rows
+                ' The new-row line has no table row behind it, so its cell can't be set.
+                If row.IsNewRow Then Exit For
                 ' Numbers start at 1 and follow the current grid order, so a sorted view is
                 ' numbered in that order. Rows hidden by a filter keep an empty _ID.
                 dgv.Rows(i).Cells("_ID").Value = i + 1

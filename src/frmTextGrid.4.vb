@@ -29,6 +29,8 @@ Partial Public Class frmTextGrid
 
             Dim intCtr As Integer = 0
             For Each row As DataGridViewRow In dgv.Rows
+                ' The new-row line has no table row behind it, so its cell can't be set.
+                If row.IsNewRow Then Exit For
                 Try
                     ' Any value CDbl cannot parse, including blanks, is stored as 0 rather than
                     ' left empty. For example, "12.5" gives 12.5 and "abc" gives 0.
@@ -83,6 +85,8 @@ Partial Public Class frmTextGrid
             Dim intCtr As Integer = 0
 
             For Each row As DataGridViewRow In dgv.Rows
+                ' The new-row line has no table row behind it, so its cell can't be set.
+                If row.IsNewRow Then Exit For
                 dgv.Rows(intCtr).Cells(TargetColHeader).Value = dgv.Rows(intCtr).Cells(StartCol).Value
                 intCtr = intCtr + 1
                 Application.DoEvents()
