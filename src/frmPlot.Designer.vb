@@ -31,6 +31,7 @@ Partial Class frmPlot
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.DoubleBuffered = True
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
         Me.MinimizeBox = False
         Me.Name = "frmPlot"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent

@@ -18,7 +18,7 @@ Public Class frmReplace
                     End If
                 Next
             Next
-            frmTextGrid.SetContentChanged(True)
+            If changed > 0 Then frmTextGrid.SetContentChanged(True)
             MessageBox.Show(changed & " cell(s) changed.", "Find & Replace", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()
         Catch ex As Exception
