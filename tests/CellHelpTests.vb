@@ -1,3 +1,4 @@
+<Collection("UI")>
 Public Class CellHelpTests
     <Fact> Sub MarkCopyFromAboveBoldAndClearFormat()
         Run(Sub(g)

@@ -1,3 +1,4 @@
+<Collection("UI")>
 Public Class EditViewTests
     <Fact> Sub FontAppliesToGridAndIsStoredInConfig()
         Run(Sub(g)

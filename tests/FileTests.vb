@@ -1,12 +1,7 @@
 Imports System.Threading
 
+<Collection("UI")>
 Public Class FileTests
-    Private Function Temp(name As String, text As String) As String
-        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & name)
-        IO.File.WriteAllText(file, text)
-        Return file
-    End Function
-
     <Fact> Sub StartSizesWindowAndGridFontFromConfig()
         Run(Sub(g)
                 Assert.Equal(New Size(900, 600), g.Size)

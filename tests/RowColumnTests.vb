@@ -1,3 +1,4 @@
+<Collection("UI")>
 Public Class RowColumnTests
     <Fact> Sub GoToLineMovesToRowOrSaysInvalid()
         Run(Sub(g)

@@ -2,6 +2,20 @@ Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+' All tests share the UI thread; once they are done it ends, so no window is still laying
+' itself out while the test domain unloads.
+<CollectionDefinition("UI")>
+Public Class UICollection
+    Implements ICollectionFixture(Of UIShutdown)
+End Class
+
+Public Class UIShutdown
+    Implements IDisposable
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Quit()
+    End Sub
+End Class
+
 ''' <summary>
 ''' Runs the program's main window on one UI thread, as the application framework does, and
 ''' answers its modal windows the way a user would.
@@ -11,6 +25,9 @@ Public Module UI
     Private uiThread As Thread
     Private mainForm As TextGrid.frmTextGrid
     Private pending As New List(Of Queue(Of Object))
+    Private answered As New HashSet(Of Form)
+    ' The run's own files: a file dialog that lists a crowded folder can fail under Xvfb.
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "tg" & Guid.NewGuid().ToString("N"))).FullName
 
     ' Runs a test body on the UI thread with the default instance of frmTextGrid, the one the
     ' other forms reach (My.Forms keeps one per thread). A modal window still open after 60 s
@@ -27,7 +44,6 @@ Public Module UI
             uiThread.IsBackground = True
             uiThread.Start()
             ready.WaitOne()
-            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() mainForm.Invoke(Sub() Application.ExitThread())
         End If
         Dim failure As Exception = Nothing
         Dim done = mainForm.BeginInvoke(Sub()
@@ -53,6 +69,20 @@ Public Module UI
                         End Sub)
         If stuck <> "" Then Throw New Exception("Modal window(s) left open: " & stuck, failure)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Public Sub Quit()
+        If uiThread Is Nothing Then Return
+        ' A dialog closed after ShowDialog stays undisposed. Disposed here, none is left for the
+        ' finalizer, which would lay out its owner after the domain's fonts are gone.
+        mainForm.Invoke(Sub()
+                            For Each f In answered
+                                f.Dispose()
+                            Next
+                            Application.ExitThread()
+                        End Sub)
+        uiThread.Join()
+        Directory.Delete(folder, True)
     End Sub
 
     Private Function Modal() As Form
@@ -82,6 +112,7 @@ Public Module UI
                                If queue.Count = 0 Then t.Stop()
                                If f Is Nothing OrElse f Is last OrElse queue.Count = 0 Then Return
                                last = f
+                               answered.Add(f)
                                Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                seen.Add(f.Text & ": " & If(field Is Nothing, "", CStr(field.GetValue(f))))
                                Dim reply = queue.Dequeue()
@@ -113,11 +144,17 @@ Public Module UI
         Loop
     End Sub
 
+    ' Writes the text to a new temporary file with the given extension.
+    Public Function Temp(ext As String, text As String) As String
+        Dim file = Path.Combine(folder, Guid.NewGuid().ToString("N") & ext)
+        IO.File.WriteAllText(file, text)
+        Return file
+    End Function
+
     ' Writes the text to a new temporary file with the given extension and loads it as the
     ' command line does.
     Public Function Load(g As TextGrid.frmTextGrid, Optional text As String = Sample, Optional ext As String = ".csv") As String
-        Dim file = Path.Combine(Path.GetTempPath(), "tg" & Guid.NewGuid().ToString("N") & ext)
-        IO.File.WriteAllText(file, text)
+        Dim file = Temp(ext, text)
         g.LoadFile(file, "", "")
         Return file
     End Function
