@@ -569,6 +569,7 @@ Partial Public Class frmTextGrid
         Me.Height = ReadConfigSetting("height")
         ' The font size setting is converted implicitly to a Single point size.
         dgv.Font = New System.Drawing.Font(ReadConfigSetting("Font"), ReadConfigSetting("FontSize"))
+        dgv.DefaultCellStyle.Font = dgv.Font
         dgv.ColumnHeadersDefaultCellStyle.Font = New System.Drawing.Font(dgv.Font, FontStyle.Bold)
         dgv.ColumnHeadersDefaultCellStyle.BackColor = Color.LightCyan
         dgv.EnableHeadersVisualStyles = False
@@ -612,6 +613,7 @@ Partial Public Class frmTextGrid
             ' Any result other than Cancel applies the font and stores it in the config.
             If FontDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
                 dgv.Font = FontDialog1.Font
+                dgv.DefaultCellStyle.Font = dgv.Font
                 dgv.ColumnHeadersDefaultCellStyle.Font = New Font(FontDialog1.Font, FontStyle.Bold)
                 dgv.EnableHeadersVisualStyles = False
                 WriteConfigSetting("font", FontDialog1.Font.Name.ToString())

@@ -3,6 +3,7 @@ Public Class EditViewTests
     <Fact> Sub FontAppliesToGridAndIsStoredInConfig()
         Run(Sub(g)
                 Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+                Load(g)
                 Dim started = g.dgv.Font
                 Answer(New Action(Of Form)(Sub(f)
                                                Dim size = Find(Of ListBox)(f).First(Function(l) l.Items.Cast(Of Object).Any(Function(i) i.ToString() = "12"))
@@ -11,10 +12,13 @@ Public Class EditViewTests
                                            End Sub))
                 g.mnuFont.PerformClick()
                 Assert.Equal(12.0F, g.dgv.Font.Size)
+                Dim cell = g.dgv(0, 0).InheritedStyle.Font
+                Assert.Equal({g.dgv.Font.Name, "12"}, {cell.Name, cell.Size.ToString()})
                 Dim config = IO.File.ReadAllText("Text Grid.exe.config")
                 Assert.Contains("key=""fontsize"" value=""12""", config)
                 Assert.Contains("key=""font"" value=""" & g.dgv.Font.Name & """", config)
                 g.dgv.Font = started
+                g.dgv.DefaultCellStyle.Font = started
             End Sub)
     End Sub
 
