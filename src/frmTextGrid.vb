@@ -87,6 +87,7 @@ Partial Public Class frmTextGrid
         ' Input: fq: Filter string, without column name
 
         Dim filterQuery As String = "" 'Stores query
+        Dim source As Object = dgv.DataSource
 
         Try
 
@@ -124,6 +125,8 @@ Partial Public Class frmTextGrid
 
             ' Filter data
             dv = dt.DefaultView
+            ' An empty view is changed unbound, as in Show All.
+            If dv.Count = 0 Then dgv.DataSource = Nothing
             ' An empty filterQuery clears RowFilter, so the view shows every row. This happens
             ' when there are no grid columns, or when the only one is _ID.
             dv.RowFilter = filterQuery
@@ -141,6 +144,7 @@ Partial Public Class frmTextGrid
             ToolStripStatusLabel1.Text = "Live search filter failed"
 
         End Try
+        dgv.DataSource = source
 
     End Sub
 

@@ -163,6 +163,28 @@ Public Class EditViewTests
             End Sub)
     End Sub
 
+    <Fact> Sub ShowAllBringsBackRowsAfterAFilterThatMatchedNone()
+        Run(Sub(g)
+                Load(g)
+                g.mnuShowAll.PerformClick()
+                Assert.Equal("Showing 4 rows", g.ToolStripStatusLabel1.Text)
+                Answer("City = 'Nowhere'>OK", "City = = 1>OK", "OK")
+                g.mnuFilter.PerformClick()
+                Pump(ms:=300)
+                g.mnuFilter.PerformClick()
+                g.mnuShowAll.PerformClick()
+                Pump(ms:=300)
+                Assert.Equal({"Ann,Bob,Cid,Dan", "Showing 4 rows", "4"}, {Cells(g, 0), g.ToolStripStatusLabel1.Text, g.dt.Rows.Count.ToString()})
+                Answer("zz>OK")
+                g.mnuFilterGlobal.PerformClick()
+                Pump(ms:=300)
+                Answer("os>OK")
+                g.mnuFilterGlobal.PerformClick()
+                Pump(ms:=300)
+                Assert.Equal({"Ann,Cid", "4"}, {Cells(g, 0), g.dt.Rows.Count.ToString()})
+            End Sub)
+    End Sub
+
     <Fact> Sub GlobalFilterKeepsRowsHoldingTextAnywhere()
         Run(Sub(g)
                 Load(g)
