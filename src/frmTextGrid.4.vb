@@ -101,9 +101,9 @@ Partial Public Class frmTextGrid
 
     Private Sub mnuRowDuplicate_Click(sender As Object, e As EventArgs) Handles mnuRowDuplicate.Click
         Try
-            Dim idx As Integer = dgv.CurrentRow.Index
-            ' The grid row index is used as the DataTable row index. The two match only while the
-            ' view is neither sorted nor filtered.
+            ' The current grid row's view item holds its table row, however the view is sorted or
+            ' filtered. The new-row line's item is not in dt, and its index -1 is refused.
+            Dim idx As Integer = dt.Rows.IndexOf(CType(dgv.CurrentRow.DataBoundItem, DataRowView).Row)
             Dim drow As DataRow = dt.Rows(idx)
             ' ImportRow appends the copy at the end of the table, not under the source row.
             dt.ImportRow(drow)
@@ -169,9 +169,10 @@ Partial Public Class frmTextGrid
 
         Try
             Dim row As DataRow = dt.NewRow
-            ' The blank row goes in before the current row. Like duplicate, this assumes the grid
-            ' index equals the table index. Any error is ignored.
-            dt.Rows.InsertAt(row, dgv.CurrentRow.Index)
+            ' The blank row goes in before the current row's table row, found as duplicate finds
+            ' it, or at the end on the new-row line. Any error is ignored.
+            Dim idx As Integer = dt.Rows.IndexOf(CType(dgv.CurrentRow.DataBoundItem, DataRowView).Row)
+            dt.Rows.InsertAt(row, If(idx < 0, dt.Rows.Count, idx))
         Catch ex As Exception
         End Try
 

@@ -34,6 +34,22 @@ Public Class RowColumnTests
             End Sub)
     End Sub
 
+    <Fact> Sub ReplicateAndInsertOnASortedGridTakeTheCurrentRow()
+        Run(Sub(g)
+                Load(g)
+                For i = 1 To 2
+                    Raise(g.dgv, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(1, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+                Next
+                g.dgv.CurrentCell = g.dgv(0, 0)
+                g.mnuRowDuplicate.PerformClick()
+                Assert.Equal("Dan,Rome,5", String.Join(",", g.dt.Rows(4).ItemArray))
+                g.dgv.CurrentCell = g.dgv(0, 0)
+                g.mnuInsertRow.PerformClick()
+                g.mnuColClearSort.PerformClick()
+                Assert.Equal("Ann,Bob,Cid,,Dan,Dan", Cells(g, 0))
+            End Sub)
+    End Sub
+
     <Fact> Sub SumLeftAndSumAboveSkipText()
         Run(Sub(g)
                 Load(g, "a,b,c,d" & vbLf & "1,y,2.5,z" & vbLf & "4,5,,6" & vbLf & "x,,," & vbLf)
