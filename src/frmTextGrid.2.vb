@@ -213,13 +213,14 @@ Partial Public Class frmTextGrid
     End Sub
 
     ''' <summary>
-    ''' Appends to dtGroupBy without clearing it, so rows from earlier calls remain. Returns "OK" on
-    ''' success and an error text otherwise.
+    ''' Clears dtGroupBy first, so it holds only this call's groups, even after a failed call.
+    ''' Returns "OK" on success and an error text otherwise.
     ''' </summary>
     Public Function GroupBySumCount(ByVal DataTableName As DataTable, ByVal GroupByColumn As String, ByVal ValueColumn As String) As String
         Try
+            dtGroupBy.Clear()
             ' The query is deferred, so a CDbl failure on a non-numeric or null value surfaces
-            ' inside the loop below. Groups added before the failure stay in dtGroupBy.
+            ' inside the loop below.
             Dim q = From row In DataTableName
                     Group By Name = row(GroupByColumn) Into Group
                     Select GroupColumn = Name,

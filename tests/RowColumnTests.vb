@@ -145,9 +145,12 @@ Public Class RowColumnTests
 
     <Fact> Sub GroupBySumsAndCountsPerGroup()
         Run(Sub(g)
-                Load(g, "k,v" & vbLf & "a,1" & vbLf & "b,2" & vbLf & "a,3.5" & vbLf)
+                Load(g, "k,v,w" & vbLf & "a,1,2" & vbLf & "b,2,x" & vbLf & "a,3.5,1" & vbLf)
                 Dim groups As String = Nothing
-                Dim seen = Answer(GroupBy("k", "v"), New Action(Of Form)(Sub(f)
+                Dim seen = Answer(GroupBy("k", "w"), "OK")
+                g.mnuGroupBy.PerformClick()
+                Assert.Equal("Group by sum/count error: Conversion from string ""x"" to type 'Double' is not valid.", seen(1))
+                seen = Answer(GroupBy("k", "v"), New Action(Of Form)(Sub(f)
                                                                            groups = String.Join(";", From r As DataGridViewRow In CType(f, TextGrid.frmGrpBy).dgvGB.Rows Select String.Join(",", From c As DataGridViewCell In r.Cells Select c.Value))
                                                                            f.Close()
                                                                        End Sub))
