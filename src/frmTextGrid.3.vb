@@ -218,15 +218,14 @@ Partial Public Class frmTextGrid
             End If
             ' Names are split on commas without trimming, so spaces around a comma become part of
             ' the name. If a name already exists, Add throws. Names added earlier in the loop stay
-            ' in dt while FieldCount is not increased.
+            ' in dt and are counted in FieldCount.
             Dim cols As String() = myCol.Split(","c)
 
             For i = 0 To cols.Count - 1
                 dt.Columns.Add(cols(i), GetType(String))
+                FieldCount = FieldCount + 1
             Next
             dgv.DataSource = dt
-
-            FieldCount = FieldCount + cols.Count
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Insert column error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

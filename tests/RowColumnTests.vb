@@ -83,6 +83,20 @@ Public Class RowColumnTests
             End Sub)
     End Sub
 
+    <Fact> Sub InsertColumnWithAnExistingNameStillSavesAFileThatLoads()
+        Run(Sub(g)
+                Dim file = Load(g)
+                Dim seen = Answer("Extra,City>OK", "OK")
+                g.mnuInsertColumn.PerformClick()
+                Assert.Equal("Insert column error: A column named 'City' already belongs to this DataTable.", seen(1))
+                g.mnuFileSave.PerformClick()
+                Assert.Equal({"Name,City,Amount,Extra", "Ann,Oslo,10,"}, IO.File.ReadAllLines(file).Take(2))
+                g.mnuFileReload.PerformClick()
+                Assert.Equal({"Name", "City", "Amount", "Extra"}, g.dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+                Assert.Equal("Ann,Bob,Cid,Dan", Cells(g, 0))
+            End Sub)
+    End Sub
+
     <Fact> Sub HeaderClickSortsAndClearSortRestoresOrder()
         Run(Sub(g)
                 Load(g)
