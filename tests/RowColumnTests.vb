@@ -34,12 +34,17 @@ Public Class RowColumnTests
             End Sub)
     End Sub
 
+    ' Two clicks on a column's header sort the grid by it, descending.
+    Private Sub SortDescending(g As TextGrid.frmTextGrid, column As Integer)
+        For i = 1 To 2
+            Raise(g.dgv, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(column, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        Next
+    End Sub
+
     <Fact> Sub ReplicateAndInsertOnASortedGridTakeTheCurrentRow()
         Run(Sub(g)
                 Load(g)
-                For i = 1 To 2
-                    Raise(g.dgv, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(1, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
-                Next
+                SortDescending(g, 1)
                 g.dgv.CurrentCell = g.dgv(0, 0)
                 g.mnuRowDuplicate.PerformClick()
                 Assert.Equal("Dan,Rome,5", String.Join(",", g.dt.Rows(4).ItemArray))
@@ -100,9 +105,7 @@ Public Class RowColumnTests
     <Fact> Sub HeaderClickSortsAndClearSortRestoresOrder()
         Run(Sub(g)
                 Load(g)
-                For i = 1 To 2
-                    Raise(g.dgv, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(1, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
-                Next
+                SortDescending(g, 1)
                 Assert.Equal("Rome,Paris,Oslo,oslo", Cells(g, 1))
                 g.mnuColClearSort.PerformClick()
                 Assert.Equal("Oslo,Paris,oslo,Rome", Cells(g, 1))
