@@ -23,9 +23,9 @@ Partial Public Class frmTextGrid
             End If
             ToolStripStatusLabel1.Text = "Searching..."
 
-            ' The last grid row is skipped. When user row-adding is on, that row is the empty new
-            ' row, whose cell values are Nothing.
-            For row As Integer = 0 To dgv.Rows.Count - 2
+            ' The empty new row, whose cell values are Nothing, is skipped. It is the last grid row
+            ' while user row-adding is on.
+            For row As Integer = 0 To dgv.Rows.Count - If(dgv.AllowUserToAddRows, 2, 1)
                 For col As Integer = 0 To dgv.Columns.Count - 1
                     ' The match is case-insensitive and finds the text anywhere in the cell.
                     If InStr(dgv.Rows(row).Cells(col).Value.ToString().ToUpper(), myFind.ToUpper(), CompareMethod.Text) > 0 Then
@@ -75,9 +75,9 @@ Partial Public Class frmTextGrid
             Next
         Next
 
-        ' Subtracting 1 leaves out that trailing new row, as row deletion does. The filter and
-        ' show-all handlers count dv.Count instead.
-        gTotal = dgv.Rows.Count - 1
+        ' Subtracting 1 leaves out the trailing new row while adding rows is allowed, as row
+        ' deletion does. The filter and show-all handlers count dv.Count instead.
+        gTotal = dgv.Rows.Count - If(dgv.AllowUserToAddRows, 1, 0)
         ToolStripStatusLabel1.Text = "Showing " & gTotal & " rows"
     End Sub
 
@@ -288,7 +288,7 @@ Partial Public Class frmTextGrid
                 For Each row As DataGridViewRow In dgv.SelectedRows
                     CType(row.DataBoundItem, DataRowView).Delete()
                 Next
-                gTotal = dgv.Rows.Count - 1
+                gTotal = dgv.Rows.Count - If(dgv.AllowUserToAddRows, 1, 0)
                 SetContentChanged(True)
                 ToolStripStatusLabel1.Text = "Showing " & gTotal & " rows"
             End If
