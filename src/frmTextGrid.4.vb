@@ -107,9 +107,8 @@ Partial Public Class frmTextGrid
             Dim drow As DataRow = dt.Rows(idx)
             ' ImportRow appends the copy at the end of the table, not under the source row.
             dt.ImportRow(drow)
-            ' Count - 2 skips the trailing new-row placeholder, so the selection lands on the
-            ' appended copy.
-            dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - 2).Cells(0)
+            ' The selection lands on the grid row of the appended copy, wherever the sort puts it.
+            dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) Not r.IsNewRow AndAlso CType(r.DataBoundItem, DataRowView).Row Is dt.Rows(dt.Rows.Count - 1)).Cells(0)
             FileContentChanged = True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Duplicate row error", MessageBoxButtons.OK, MessageBoxIcon.Error)

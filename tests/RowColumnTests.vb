@@ -48,6 +48,7 @@ Public Class RowColumnTests
                 g.dgv.CurrentCell = g.dgv(0, 0)
                 g.mnuRowDuplicate.PerformClick()
                 Assert.Equal("Dan,Rome,5", String.Join(",", g.dt.Rows(4).ItemArray))
+                Assert.Same(g.dt.Rows(4), CType(g.dgv.CurrentRow.DataBoundItem, DataRowView).Row)
                 g.dgv.CurrentCell = g.dgv(0, 0)
                 g.mnuInsertRow.PerformClick()
                 g.mnuColClearSort.PerformClick()
