@@ -82,11 +82,11 @@ Partial Public Class frmTextGrid
                 Do While sr.Peek() <> -1
                     Dim Alt As String = sr.ReadLine()
                     Dim NewText() As String = Alt.Split(Delim)
-                    FieldCount = NewText.Count
+                    Dim LineFieldCount As Integer = NewText.Count
                     ' Each line keeps its own field count. A line with more fields than columns
                     ' makes Rows.Add throw, and a line with fewer leaves the trailing cells empty.
-                    ReDim buffer(FieldCount - 1)
-                    For n As Integer = 0 To FieldCount - 1
+                    ReDim buffer(LineFieldCount - 1)
+                    For n As Integer = 0 To LineFieldCount - 1
                         buffer(n) = NewText(n)
                     Next
                     If FirstLineHeader = 1 And i = 0 Then

@@ -91,6 +91,10 @@ Public Class FileTests
                 g.mnuFileSaveAs.PerformClick()
                 Assert.Equal("SaveFile error: Invalid file type.", seen(1))
                 Assert.False(IO.File.Exists(file & ".md"))
+                ' A blank last line has one field; the header keeps every column.
+                file = Load(g, Sample & vbLf)
+                g.mnuFileSave.PerformClick()
+                Assert.Equal("Name,City,Amount", IO.File.ReadAllLines(file)(0))
             End Sub)
     End Sub
 
