@@ -130,9 +130,9 @@ Partial Public Class frmTextGrid
 
         ToolStripStatusLabel1.Text = "Saving..."
 
-        Dim ext As String = Path.GetExtension(SaveFileName)
+        Dim ext As String = LCase(Path.GetExtension(SaveFileName))
         ' gGridFileType is untyped, so Contains is resolved at run time. GetExtension includes the
-        ' dot, for example ".csv".
+        ' dot, for example ".csv", and is compared in lower case.
         If gGridFileType.contains(ext) = True Then
             SaveGrid(SaveFileName)
             pixSave.BackColor = Color.LimeGreen

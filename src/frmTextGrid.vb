@@ -184,10 +184,9 @@ Partial Public Class frmTextGrid
             End If
 
             ' Call the real function
-            Dim sExtension As String = Path.GetExtension(FileName)
-            ' The extension includes the dot, and Contains compares exact strings, so ".CSV" is
-            ' rejected while ".csv" is accepted. The "All files" choice in the dialog still has to
-            ' pass this check.
+            Dim sExtension As String = LCase(Path.GetExtension(FileName))
+            ' The extension includes the dot and is compared in lower case, so ".CSV" is accepted
+            ' as ".csv" is. The "All files" choice in the dialog still has to pass this check.
             If gGridFileType.contains(sExtension) = True Then
                 ' Delimiter and Header are passed through unchanged. Empty strings mean the caller
                 ' made no menu override.

@@ -25,6 +25,10 @@ Public Class FileTests
                 Pump(Function() seen.Count = 1)
                 Assert.Equal("Wrong file: Unsupported file extension", seen(0))
                 Assert.Equal("1,5", Cells(g, 0))
+                Dim upper = Load(g, "x,y" & vbLf & "3,4" & vbLf, ".CSV")
+                Assert.Equal("3", Cells(g, 0))
+                g.mnuFileSave.PerformClick()
+                Assert.Equal("Grid data saved in " & upper, g.ToolStripStatusLabel1.Text)
             End Sub)
     End Sub
 
