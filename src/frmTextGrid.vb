@@ -101,8 +101,8 @@ Partial Public Class frmTextGrid
                 ' Get column name to be searched on
                 Dim colName As String = dgv.Columns.Item(i).Name.ToString
 
-                ' Column 0 starts the query without a leading OR. Every later column is appended
-                ' with one.
+                ' The first searched column starts the query without a leading OR. Every later
+                ' column is appended with one.
                 If i = 0 Then
                     If colName <> "_ID" Then
                         ' Example: with fq = "ab" and columns Name and City, the query becomes
@@ -114,7 +114,7 @@ Partial Public Class frmTextGrid
                 Else
                     'Static internal columns like _ID should not be part of the filtering eg. _ID = 132
                     If colName <> "_ID" Then
-                        filterQuery = filterQuery & " OR " & "[" & colName & "]" & " LIKE " & "'%" & safeFq & "%'"
+                        filterQuery = filterQuery & If(filterQuery = "", "", " OR ") & "[" & colName & "]" & " LIKE " & "'%" & safeFq & "%'"
                     End If
 
                 End If

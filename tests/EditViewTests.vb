@@ -203,6 +203,11 @@ Public Class EditViewTests
                 g.mnuFilterGlobal.PerformClick()
                 Assert.Equal("Global Filter: At least 2 characters are required", seen(1))
                 Assert.Equal("Ann,Cid", Cells(g, 0))
+                ' An _ID first column is left out of the search.
+                Load(g, "_ID,Name" & vbLf & "1,Bob" & vbLf & "2,Ann" & vbLf)
+                Answer("bo>OK")
+                g.mnuFilterGlobal.PerformClick()
+                Assert.Equal("Bob", Cells(g, 1))
             End Sub)
     End Sub
 
