@@ -91,8 +91,9 @@ Partial Public Class frmTextGrid
 
         Try
 
-            ' Quotes in the search text must be doubled inside the filter literal
-            Dim safeFq As String = Replace(fq, "'", "''")
+            ' Quotes in the search text must be doubled inside the filter literal, and the
+            ' wildcards * and % and the brackets are taken literally inside brackets
+            Dim safeFq As String = System.Text.RegularExpressions.Regex.Replace(Replace(fq, "'", "''"), "[\[\]*%]", "[$0]")
 
             ' The searched fields come from the grid's columns, not from dt. Only columns present
             ' in dgv are included.
