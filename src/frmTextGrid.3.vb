@@ -457,15 +457,11 @@ Partial Public Class frmTextGrid
                 ' refilling.
                 frmLOV.dgvLOV.Rows.Clear()
 
-                ' CStr of DBNull throws, so a null current cell is set to "??" first. This is a
-                ' real edit: it raises CellValueChanged and marks the file as changed.
-                If IsDBNull(dgv.CurrentCell.Value) Then
-                    dgv.CurrentCell.Value = "??"
-                End If
-
+                ' CStr of DBNull throws, so a null value in any row is listed as "??". The cells
+                ' themselves are left as they are.
                 ' Distinct keeps values in first-seen order, following the grid's current sort and
                 ' filter.
-                Dim ar As String() = (From row As DataGridViewRow In dgv.Rows Select CStr(row.Cells(dgv.CurrentCell.ColumnIndex).Value)).Distinct().ToArray()
+                Dim ar As String() = (From row As DataGridViewRow In dgv.Rows Let v = row.Cells(dgv.CurrentCell.ColumnIndex).Value Select If(IsDBNull(v), "??", CStr(v))).Distinct().ToArray()
                 For i As Integer = 0 To ar.Count - 1
                     frmLOV.dgvLOV.Rows.Add(ar(i))
                     Application.DoEvents()

@@ -229,15 +229,20 @@ Public Class EditViewTests
 
     <Fact> Sub F3ListsDistinctColumnValues()
         Run(Sub(g)
-                Load(g, Sample & "Eve,Oslo,1" & vbLf)
-                g.dgv.CurrentCell = g.dgv(1, 0)
+                Load(g, Sample & "Eve,Oslo,1" & vbLf & "Fay" & vbLf)
                 Dim values As String = Nothing
-                Answer(New Action(Of Form)(Sub(f)
-                                               values = String.Join(",", From r As DataGridViewRow In TextGrid.My.MyProject.Forms.frmLOV.dgvLOV.Rows Select r.Cells(0).Value)
-                                               f.Close()
-                                           End Sub))
-                Raise(g.dgv, "OnKeyDown", New KeyEventArgs(Keys.F3))
-                Assert.Equal("Oslo,Paris,oslo,Rome,", values)
+                ' Null values are listed as "??" and left in their cells, also the current one.
+                For Each row In {0, 5}
+                    g.dgv.CurrentCell = g.dgv(1, row)
+                    Answer(New Action(Of Form)(Sub(f)
+                                                   values = String.Join(",", From r As DataGridViewRow In TextGrid.My.MyProject.Forms.frmLOV.dgvLOV.Rows Select r.Cells(0).Value)
+                                                   f.Close()
+                                               End Sub))
+                    Raise(g.dgv, "OnKeyDown", New KeyEventArgs(Keys.F3))
+                    Assert.Equal("Oslo,Paris,oslo,Rome,??,", values)
+                Next
+                Assert.True(IsDBNull(g.dt.Rows(5)("City")))
+                Assert.False(g.FileContentChanged)
             End Sub)
     End Sub
 End Class
