@@ -98,15 +98,18 @@ Partial Public Class frmTextGrid
     End Sub
 
     Private Sub mnuColumnWidth_Click(sender As Object, e As EventArgs) Handles mnuColumnWidth.Click
-        Dim col As Integer = dgv.CurrentCell.ColumnIndex
+        Try
+            Dim col As Integer = dgv.CurrentCell.ColumnIndex
 
-        ' Width must be 50 to 500 inclusive, and the box offers 100 as the default. Other numbers
-        ' leave the width unchanged.
-        Dim coln As Integer = InputBox("Enter desired column width [50-500]", "Column width", 100)
-        If coln < 50 Or coln > 500 Then
-            Return
-        End If
-        dgv.Columns(col).Width = coln
+            ' Width must be 50 to 500 inclusive, and the box offers 100 as the default. Other
+            ' numbers, a cancel or text that is no number leave the width unchanged.
+            Dim coln As Integer = InputBox("Enter desired column width [50-500]", "Column width", 100)
+            If coln < 50 Or coln > 500 Then
+                Return
+            End If
+            dgv.Columns(col).Width = coln
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub mnuColumnSum_Click(sender As Object, e As EventArgs) Handles mnuColumnSum.Click

@@ -178,7 +178,10 @@ Partial Public Class frmTextGrid
     End Sub
 
     Private Sub mnuCellFormatBold_Click(sender As Object, e As EventArgs) Handles mnuCellFormatBold.Click
-        FormatToggleBold(dgv)
+        Try
+            FormatToggleBold(dgv)
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub mnuFileFormatSave_Click(sender As Object, e As EventArgs) Handles mnuFileFormatSave.Click

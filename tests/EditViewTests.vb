@@ -127,6 +127,9 @@ Public Class EditViewTests
                 Answer("20>OK")
                 g.mnuColumnWidth.PerformClick()
                 Assert.Equal(200, g.dgv.Columns(1).Width)
+                Answer("Cancel")
+                g.mnuColumnWidth.PerformClick()
+                Assert.Equal(200, g.dgv.Columns(1).Width)
             End Sub)
     End Sub
 

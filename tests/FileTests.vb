@@ -130,6 +130,9 @@ Public Class FileTests
                 g.mnuFileClose.PerformClick()
                 Assert.Null(g.dgv.DataSource)
                 Assert.Null(g.FileName)
+                ' With no grid, Bold and Width have no cell to act on and do nothing.
+                g.mnuCellFormatBold.PerformClick()
+                g.mnuColumnWidth.PerformClick()
             End Sub)
     End Sub
 
