@@ -241,6 +241,7 @@ Partial Public Class frmTextGrid
     Private Sub mnuCSVtoPDV_Click(sender As Object, e As EventArgs) Handles mnuCSVtoPDV.Click
         Try
             OpenFileDialog1.Filter = "CSV files|*.csv"
+            OpenFileDialog1.FileName = ""
             Dim sf As String = ""
 
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
@@ -323,6 +324,7 @@ Partial Public Class frmTextGrid
     Private Sub mnuTSVtoPDV_Click(sender As Object, e As EventArgs) Handles mnuTSVtoPDV.Click
         Try
             OpenFileDialog1.Filter = "TSV files|*.tsv"
+            OpenFileDialog1.FileName = ""
             Dim sf As String = ""
 
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then

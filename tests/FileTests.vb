@@ -147,6 +147,10 @@ Public Class FileTests
                 g.mnuTSVtoPDV.PerformClick()
                 Assert.Equal("a|b", IO.File.ReadAllLines(tsv & ".pdv")(0))
                 Assert.Equal("TSV to PDV: TSV converted to PDV", seen(2))
+                ' Cancelling the open dialog stops the conversion, though a file was picked before.
+                seen = Answer("Cancel", New Action(Of Form)(Sub(f) f.Close()))
+                g.mnuCSVtoPDV.PerformClick()
+                Assert.Equal("CSV open error: Please select a valid CSV file.", seen(1))
             End Sub)
     End Sub
 
