@@ -224,6 +224,7 @@ Partial Public Class frmTextGrid
     Private Sub mnuPlot_Click(sender As Object, e As EventArgs) Handles mnuPlot.Click
         Dim m = New frmPlot
         m.ShowDialog()
+        m.Dispose()
     End Sub
 
     Private Sub mnuLiveFilter_Click(sender As Object, e As EventArgs) Handles mnuLiveFilter.Click
