@@ -83,14 +83,8 @@ Partial Public Class frmTextGrid
 
     Private Sub mnuShowAll_Click(sender As Object, e As EventArgs) Handles mnuShowAll.Click
         ToolStripStatusLabel1.Text = "Showing all..."
-        ' Nothing removes the row filter of dt's view, the one the grid shows. Under Mono an empty
-        ' view takes a pending row from the grid's new-row line, so the grid is unbound around the
-        ' change and bound again to what it showed.
-        Dim source As Object = dgv.DataSource
-        dv = dt.DefaultView
-        If dv.Count = 0 Then dgv.DataSource = Nothing
-        dv.RowFilter = Nothing
-        dgv.DataSource = source
+        ' Nothing removes the row filter of dt's view, the one the grid shows.
+        SetRowFilter(Nothing)
 
         gTotal = dv.Count
         ToolStripStatusLabel1.Text = "Showing " & gTotal & " rows"
@@ -151,7 +145,6 @@ Partial Public Class frmTextGrid
     End Sub
 
     Private Sub mnuFilter_Click(sender As Object, e As EventArgs) Handles mnuFilter.Click
-        Dim source As Object = dgv.DataSource
         Try
             Dim flt As String = InputBox("Enter filter statement" & vbNewLine & "using SQL syntax", "Filter", "")
             If flt = "" Then
@@ -162,11 +155,8 @@ Partial Public Class frmTextGrid
             Application.DoEvents()
             ' The grid shows dt's default view, so setting its RowFilter filters the grid
             ' directly. The filter uses DataColumn expression syntax, e.g. Age > 30 AND City =
-            ' 'Oslo'. A malformed expression raises SyntaxErrorException. An empty view is
-            ' changed unbound, as in Show All.
-            dv = dt.DefaultView
-            If dv.Count = 0 Then dgv.DataSource = Nothing
-            dv.RowFilter = flt
+            ' 'Oslo'. A malformed expression raises SyntaxErrorException.
+            SetRowFilter(flt)
 
             gTotal = dv.Count
             ToolStripStatusLabel1.Text = "Showing " & gTotal & " rows"
@@ -180,7 +170,6 @@ Partial Public Class frmTextGrid
             MessageBox.Show(ex.Message, "Filter error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ToolStripStatusLabel1.Text = "Filtering failed"
         End Try
-        dgv.DataSource = source
     End Sub
 
     Private Sub mnuReorderColumn_Click(sender As Object, e As EventArgs) Handles mnuReorderColumn.Click

@@ -87,7 +87,6 @@ Partial Public Class frmTextGrid
         ' Input: fq: Filter string, without column name
 
         Dim filterQuery As String = "" 'Stores query
-        Dim source As Object = dgv.DataSource
 
         Try
 
@@ -125,12 +124,9 @@ Partial Public Class frmTextGrid
             Application.DoEvents()
 
             ' Filter data
-            dv = dt.DefaultView
-            ' An empty view is changed unbound, as in Show All.
-            If dv.Count = 0 Then dgv.DataSource = Nothing
             ' An empty filterQuery clears RowFilter, so the view shows every row. This happens
             ' when there are no grid columns, or when the only one is _ID.
-            dv.RowFilter = filterQuery
+            SetRowFilter(filterQuery)
 
             ' After this line gTotal holds the filtered count, not the number of rows in dt.
             gTotal = dv.Count
@@ -145,8 +141,21 @@ Partial Public Class frmTextGrid
             ToolStripStatusLabel1.Text = "Live search filter failed"
 
         End Try
-        dgv.DataSource = source
 
+    End Sub
+
+    ' Sets the row filter of dt's view, the one the grid shows. Under Mono an empty view takes a
+    ' pending row from the grid's new-row line, so the grid is unbound around the change and
+    ' bound again to what it showed.
+    Private Sub SetRowFilter(filter As String)
+        Dim source As Object = dgv.DataSource
+        dv = dt.DefaultView
+        If dv.Count = 0 Then dgv.DataSource = Nothing
+        Try
+            dv.RowFilter = filter
+        Finally
+            dgv.DataSource = source
+        End Try
     End Sub
 
     Public Sub LoadFile(InputFileName As String, Optional Delimiter As String = "", Optional Header As String = "")
