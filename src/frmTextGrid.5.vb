@@ -1,4 +1,0 @@
-Partial Public Class frmTextGrid
-    Inherits System.Windows.Forms.Form
-
-End Class
