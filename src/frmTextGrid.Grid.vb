@@ -519,7 +519,7 @@ Partial Public Class frmTextGrid
 
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTextGrid_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         If FileContentChanged = True Then
             If MessageBox.Show("Do you want to save changes?", "Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -531,7 +531,7 @@ Partial Public Class frmTextGrid
 
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTextGrid_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         dgv.Dock = DockStyle.Fill
         Dim la() As String = Environment.GetCommandLineArgs()

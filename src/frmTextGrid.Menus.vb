@@ -369,7 +369,7 @@ Partial Public Class frmTextGrid
         dgv.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
     End Sub
 
-    Private Sub RevertToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NoneToolStripMenuItem.Click
+    Private Sub NoneToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NoneToolStripMenuItem.Click
         dgv.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
     End Sub
 
@@ -385,7 +385,7 @@ Partial Public Class frmTextGrid
         dgv.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells
     End Sub
 
-    Private Sub RevertToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles RevertToolStripMenuItem.Click
+    Private Sub RevertToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RevertToolStripMenuItem.Click
         dgv.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
     End Sub
 
