@@ -216,12 +216,12 @@ Partial Public Class frmTextGrid
     ''' Clears dtGroupBy first, so it holds only this call's groups, even after a failed call.
     ''' Returns "OK" on success and an error text otherwise.
     ''' </summary>
-    Public Function GroupBySumCount(ByVal DataTableName As DataTable, ByVal GroupByColumn As String, ByVal ValueColumn As String) As String
+    Public Function GroupBySumCount(ByVal Table As DataTable, ByVal GroupByColumn As String, ByVal ValueColumn As String) As String
         Try
             dtGroupBy.Clear()
             ' The query is deferred, so a CDbl failure on a non-numeric or null value surfaces
             ' inside the loop below.
-            Dim q = From row In DataTableName
+            Dim q = From row In Table
                     Group By Name = row(GroupByColumn) Into Group
                     Select GroupColumn = Name,
                     SumColumn = Group.Sum(Function(row) CDbl(row(ValueColumn))),
@@ -291,7 +291,7 @@ Partial Public Class frmTextGrid
 
     End Function
 
-    Public Sub SaveGridFormat(ByVal DataGridName As System.Windows.Forms.DataGridView, ByVal FormatFileName As String)
+    Public Sub SaveGridFormat(ByVal Grid As System.Windows.Forms.DataGridView, ByVal FormatFileName As String)
 
         Try
             Dim format As String = ""
@@ -307,7 +307,7 @@ Partial Public Class frmTextGrid
             For i As Integer = 0 To RowCount - 1
                 For j As Integer = 0 To ColCount - 1
                     strFontStyle = GetFontStyle(i, j)
-                    clr = DataGridName.Rows(i).Cells(j).Style.BackColor
+                    clr = Grid.Rows(i).Cells(j).Style.BackColor
                     ' Color.ToString gives "Color [Name]", and this keeps just the name. For
                     ' example, "Color [Red]" has 11 characters, and Substring(7, 3) gives "Red".
                     ' An unset color yields "Empty".
@@ -344,7 +344,7 @@ Partial Public Class frmTextGrid
 
     End Function
 
-    Public Sub LoadGridFormat(ByVal DataGridName As System.Windows.Forms.DataGridView, ByVal FormatFileName As String)
+    Public Sub LoadGridFormat(ByVal Grid As System.Windows.Forms.DataGridView, ByVal FormatFileName As String)
 
         If Not My.Computer.FileSystem.FileExists(FileName & ".gfm") Then
             MessageBox.Show("Format file does not exist.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -361,11 +361,11 @@ Partial Public Class frmTextGrid
                     ' Fields are row, column, font style and color name. "Empty" is skipped so the
                     ' cell keeps its inherited color.
                     If NewText(3) <> "Empty" Then
-                        DataGridName.Rows(NewText(0)).Cells(CInt(NewText(1))).Style.BackColor = System.Drawing.Color.FromName(NewText(3))
+                        Grid.Rows(NewText(0)).Cells(CInt(NewText(1))).Style.BackColor = System.Drawing.Color.FromName(NewText(3))
                     End If
                     ' Bold is the only font style restored.
                     If NewText(2) = "Bold" Then
-                        DataGridName.Rows(NewText(0)).Cells(CInt(NewText(1))).Style.Font = New System.Drawing.Font(DataGridName.Font, System.Drawing.FontStyle.Bold)
+                        Grid.Rows(NewText(0)).Cells(CInt(NewText(1))).Style.Font = New System.Drawing.Font(Grid.Font, System.Drawing.FontStyle.Bold)
                     End If
                 Loop
             End Using
@@ -377,17 +377,17 @@ Partial Public Class frmTextGrid
 
     End Sub
 
-    Public Sub FormatToggleBold(ByVal DataGridName As System.Windows.Forms.DataGridView)
+    Public Sub FormatToggleBold(ByVal Grid As System.Windows.Forms.DataGridView)
 
         Dim i, j As Integer
 
-        i = DataGridName.CurrentCell.RowIndex
-        j = DataGridName.CurrentCell.ColumnIndex
+        i = Grid.CurrentCell.RowIndex
+        j = Grid.CurrentCell.ColumnIndex
         ' Only Regular and Bold toggle. Any other style, such as Italic, is left unchanged.
         If GetFontStyle(i, j) = "Regular" Then
-            DataGridName.Rows(i).Cells(j).Style.Font = New System.Drawing.Font(DataGridName.Font, System.Drawing.FontStyle.Bold)
+            Grid.Rows(i).Cells(j).Style.Font = New System.Drawing.Font(Grid.Font, System.Drawing.FontStyle.Bold)
         ElseIf GetFontStyle(i, j) = "Bold" Then
-            DataGridName.Rows(i).Cells(j).Style.Font = New System.Drawing.Font(DataGridName.Font, System.Drawing.FontStyle.Regular)
+            Grid.Rows(i).Cells(j).Style.Font = New System.Drawing.Font(Grid.Font, System.Drawing.FontStyle.Regular)
         End If
 
     End Sub
