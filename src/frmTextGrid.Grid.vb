@@ -47,10 +47,10 @@ Partial Public Class frmTextGrid
             ToolStripStatusLabel1.Text = "Loading..."
             Using sr As StreamReader = New StreamReader(FileName)
                 Do While sr.Peek() <> -1
-                    Dim Alt As String = sr.ReadLine()
+                    Dim TextLine As String = sr.ReadLine()
                     ' Delim is converted to a Char for Split, so only its first character
                     ' separates fields.
-                    Dim NewText() As String = Alt.Split(Delim)
+                    Dim NewText() As String = TextLine.Split(Delim)
                     FieldCount = NewText.Count
                     ReDim buffer(FieldCount - 1)
                     For n As Integer = 0 To FieldCount - 1
@@ -80,8 +80,8 @@ Partial Public Class frmTextGrid
             i = 0
             Using sr As StreamReader = New StreamReader(FileName)
                 Do While sr.Peek() <> -1
-                    Dim Alt As String = sr.ReadLine()
-                    Dim NewText() As String = Alt.Split(Delim)
+                    Dim TextLine As String = sr.ReadLine()
+                    Dim NewText() As String = TextLine.Split(Delim)
                     Dim LineFieldCount As Integer = NewText.Count
                     ' Each line keeps its own field count. A line with more fields than columns
                     ' makes Rows.Add throw, and a line with fewer leaves the trailing cells empty.
@@ -350,14 +350,12 @@ Partial Public Class frmTextGrid
             MessageBox.Show("Format file does not exist.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        Dim FieldName As String()
         Try
-            ReDim FieldName(4)
             ToolStripStatusLabel1.Text = "Format loading..."
             Using sr As StreamReader = New StreamReader(FormatFileName)
                 Do While sr.Peek() <> -1
-                    Dim Alt As String = sr.ReadLine()
-                    Dim NewText() As String = Alt.Split(",")
+                    Dim TextLine As String = sr.ReadLine()
+                    Dim NewText() As String = TextLine.Split(",")
                     ' Fields are row, column, font style and color name. "Empty" is skipped so the
                     ' cell keeps its inherited color.
                     If NewText(3) <> "Empty" Then
@@ -400,12 +398,10 @@ Partial Public Class frmTextGrid
     Public Function SumRange(ByVal dgv As System.Windows.Forms.DataGridView, ByVal what As String) As Double
         Dim i, j As Integer
         Dim SumCell As Double
-        Dim Result As Double
         Dim Value As Double
         Try
             i = dgv.CurrentCell.RowIndex
             j = dgv.CurrentCell.ColumnIndex
-            Result = 0.0
             If what = "left" Then
                 ' The bound j - 1 is evaluated once, before j is reused as the loop variable. For
                 ' example, with the current column at 3, columns 0 to 2 are summed.
@@ -415,7 +411,7 @@ Partial Public Class frmTextGrid
                     Else
                         Value = 0.0
                     End If
-                    SumCell += Result + Value
+                    SumCell += Value
                 Next
             ElseIf what = "above" Then
                 For i = 0 To i - 1
@@ -424,7 +420,7 @@ Partial Public Class frmTextGrid
                     Else
                         Value = 0.0
                     End If
-                    SumCell += Result + Value
+                    SumCell += Value
                 Next
             End If
             SumRange = SumCell

@@ -97,11 +97,11 @@ Partial Public Class frmTextGrid
 
             ' Width must be 50 to 500 inclusive, and the box offers 100 as the default. Other
             ' numbers, a cancel or text that is no number leave the width unchanged.
-            Dim coln As Integer = InputBox("Enter desired column width [50-500]", "Column width", 100)
-            If coln < 50 Or coln > 500 Then
+            Dim colWidth As Integer = InputBox("Enter desired column width [50-500]", "Column width", 100)
+            If colWidth < 50 Or colWidth > 500 Then
                 Return
             End If
-            dgv.Columns(col).Width = coln
+            dgv.Columns(col).Width = colWidth
         Catch ex As Exception
         End Try
     End Sub

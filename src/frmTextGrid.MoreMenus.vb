@@ -3,8 +3,6 @@ Imports System.IO
 Partial Public Class frmTextGrid
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Private Sub mnuColConvNum_Click(sender As Object, e As EventArgs) Handles mnuColConvNum.Click
 
         Try
