@@ -5,8 +5,8 @@ Public Class frmGrpByInput
         ' Both lists hold every grid column; the string and numeric roles the labels name are not
         ' checked.
         For i = 0 To frmTextGrid.dgv.Columns.Count - 1
-            cboGrpBy.Items.Add(frmTextGrid.dgv.Columns(i).Name.ToString)
-            cboSumCol.Items.Add(frmTextGrid.dgv.Columns(i).Name.ToString)
+            cboGrpBy.Items.Add(frmTextGrid.dgv.Columns(i).Name)
+            cboSumCol.Items.Add(frmTextGrid.dgv.Columns(i).Name)
 
         Next
     End Sub

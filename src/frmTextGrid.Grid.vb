@@ -155,7 +155,7 @@ Partial Public Class frmTextGrid
                 For i As Integer = 1 To FieldCount
                     ' Header names are written in display order, limited to the first FieldCount
                     ' columns.
-                    rowValues.Append(headers(i - 1).ToString)
+                    rowValues.Append(headers(i - 1))
                     If i < FieldCount Then rowValues.Append(Delim)
                 Next i
                 rowValues.AppendLine()
@@ -272,7 +272,7 @@ Partial Public Class frmTextGrid
         '
         ' Specify list of possible delimiters.
         ' 
-        delimList = "|¦,;¬:" & Chr(9)
+        delimList = "|¦,;¬:" & vbTab
         '
         ' Find which of above has most occurrences.
         ' 
@@ -312,7 +312,7 @@ Partial Public Class frmTextGrid
                     ' example, "Color [Red]" has 11 characters, and Substring(7, 3) gives "Red".
                     ' An unset color yields "Empty".
                     clrName = clr.ToString.Substring(7, Len(clr.ToString) - 1 - 7)
-                    format = format & i & "," & j & "," & strFontStyle & "," & clrName & Chr(13) + vbLf
+                    format = format & i & "," & j & "," & strFontStyle & "," & clrName & vbCrLf
                     Application.DoEvents()
                 Next j
             Next i
@@ -538,18 +538,18 @@ Partial Public Class frmTextGrid
             Case 2 ' 1 extra argument - filename only
                 ' Only the last three characters are checked. Any extension other than pdv or csv
                 ' loads nothing.
-                Dim ext As String = Microsoft.VisualBasic.Strings.Right(la(1).ToString, 3).ToLower
+                Dim ext As String = Microsoft.VisualBasic.Strings.Right(la(1), 3).ToLower
                 If ext = "pdv" Then
-                    LoadFile(la(1).ToString, "|", "1")
+                    LoadFile(la(1), "|", "1")
                     mnuFileSave.Enabled = True
                 ElseIf ext = "csv" Then
-                    LoadFile(la(1).ToString, ",", "1")
+                    LoadFile(la(1), ",", "1")
                     mnuFileSave.Enabled = True
                 End If
             ' The argument list includes the program path at index 0, so 4 entries means three
             ' user arguments: file, delimiter and header flag.
             Case 4 ' 1st argument = filename, 2nd = delim character, 3rd = has header
-                LoadFile(la(1).ToString, la(2).ToString, la(3).ToString)
+                LoadFile(la(1), la(2), la(3))
                 mnuFileSave.Enabled = True
             Case Else ' unexpected number of arguments
                 MessageBox.Show("Wrong number of arguments supplied" & vbCrLf & "No action taken.", "Argument error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -613,7 +613,7 @@ Partial Public Class frmTextGrid
                 dgv.DefaultCellStyle.Font = dgv.Font
                 dgv.ColumnHeadersDefaultCellStyle.Font = New Font(FontDialog1.Font, FontStyle.Bold)
                 dgv.EnableHeadersVisualStyles = False
-                WriteConfigSetting("font", FontDialog1.Font.Name.ToString())
+                WriteConfigSetting("font", FontDialog1.Font.Name)
                 WriteConfigSetting("fontsize", FontDialog1.Font.Size.ToString())
             End If
         Catch ex As Exception

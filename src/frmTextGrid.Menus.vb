@@ -252,16 +252,10 @@ Partial Public Class frmTextGrid
                 ' Only commas next to a quote become pipes. Commas between unquoted fields and
                 ' commas inside quoted values stay. Example: "a","b",3 becomes "a|b",3, then
                 ' "a|b|3, then a|b|3.
-                Dim s1 As String = Chr(34) & "," & Chr(34)
-                Dim s2 As String = "," & Chr(34)
-                Dim s3 As String = Chr(34) & ","
-                Dim ns As String = "|"
-                Dim sq As String = Chr(34)
-
-                Dim txt As String = My.Computer.FileSystem.ReadAllText(sf).Replace(s1, ns)
-                txt = txt.Replace(s2, ns)
-                txt = txt.Replace(s3, ns)
-                txt = txt.Replace(sq, "")
+                Dim txt As String = My.Computer.FileSystem.ReadAllText(sf).Replace(ControlChars.Quote & "," & ControlChars.Quote, "|")
+                txt = txt.Replace("," & ControlChars.Quote, "|")
+                txt = txt.Replace(ControlChars.Quote & ",", "|")
+                txt = txt.Replace(ControlChars.Quote, "")
                 ' False overwrites an existing target file instead of appending.
                 My.Computer.FileSystem.WriteAllText(df, txt, False)
                 MessageBox.Show("CSV converted to PDV", "CSV to PDV", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -332,12 +326,8 @@ Partial Public Class frmTextGrid
 
                 ' Every tab becomes a pipe and every double quote is removed, including quotes
                 ' inside values. For example, a<tab>"b" becomes a|b.
-                Dim s1 As String = vbTab
-                Dim ns As String = "|"
-                Dim sq As String = Chr(34)
-
-                Dim txt As String = My.Computer.FileSystem.ReadAllText(sf).Replace(s1, ns)
-                txt = txt.Replace(sq, "")
+                Dim txt As String = My.Computer.FileSystem.ReadAllText(sf).Replace(vbTab, "|")
+                txt = txt.Replace(ControlChars.Quote, "")
                 My.Computer.FileSystem.WriteAllText(df, txt, False)
                 MessageBox.Show("TSV converted to PDV", "TSV to PDV", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else

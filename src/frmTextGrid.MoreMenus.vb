@@ -296,7 +296,7 @@ Partial Public Class frmTextGrid
 
     Private Sub mnuNoHeader_Click(sender As Object, e As EventArgs) Handles mnuNoHeader.Click
         ' Passing 0 as the header flag treats the first line as data.
-        LoadGrid(Me.Delim, CStr(0))
+        LoadGrid(Me.Delim, "0")
     End Sub
 
     'Form overrides dispose to clean up the component list.

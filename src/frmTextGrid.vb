@@ -99,7 +99,7 @@ Partial Public Class frmTextGrid
             For i = 0 To dgv.Columns.Count - 1
 
                 ' Get column name to be searched on
-                Dim colName As String = dgv.Columns.Item(i).Name.ToString
+                Dim colName As String = dgv.Columns.Item(i).Name
 
                 ' The first searched column starts the query without a leading OR. Every later
                 ' column is appended with one.
