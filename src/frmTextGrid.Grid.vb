@@ -227,16 +227,16 @@ Partial Public Class frmTextGrid
                     SumColumn = Group.Sum(Function(row) CDbl(row(ValueColumn))),
                     CountColumn = Group.Count()
 
-            Dim j As Double = 0.0
-            Dim k As Double = 0.0
+            Dim SumTotal As Double = 0.0
+            Dim CountTotal As Double = 0.0
             For Each item As Object In q
                 dtGroupBy.Rows.Add(item.GroupColumn, item.SumColumn, item.CountColumn)
-                j += item.SumColumn
-                k += item.CountColumn
+                SumTotal += item.SumColumn
+                CountTotal += item.CountColumn
                 Application.DoEvents()
             Next
             ' The total row holds the sum of all group sums and the sum of all group counts.
-            dtGroupBy.Rows.Add("_ TOTAL _", j, k)
+            dtGroupBy.Rows.Add("_ TOTAL _", SumTotal, CountTotal)
             GroupBySumCount = "OK"
 
         Catch ex As Exception
