@@ -101,22 +101,14 @@ Partial Public Class frmTextGrid
                 ' Get column name to be searched on
                 Dim colName As String = dgv.Columns.Item(i).Name
 
-                ' The first searched column starts the query without a leading OR. Every later
-                ' column is appended with one.
-                If i = 0 Then
-                    If colName <> "_ID" Then
-                        ' Example: with fq = "ab" and columns Name and City, the query becomes
-                        ' [Name] LIKE '%ab%' OR [City] LIKE '%ab%'. The brackets allow column
-                        ' names with spaces, and the % on each side matches the text anywhere in
-                        ' the value.
-                        filterQuery = "[" & colName & "]" & " LIKE " & "'%" & safeFq & "%'"
-                    End If
-                Else
-                    'Static internal columns like _ID should not be part of the filtering eg. _ID = 132
-                    If colName <> "_ID" Then
-                        filterQuery = filterQuery & If(filterQuery = "", "", " OR ") & "[" & colName & "]" & " LIKE " & "'%" & safeFq & "%'"
-                    End If
-
+                'Static internal columns like _ID should not be part of the filtering eg. _ID = 132
+                If colName <> "_ID" Then
+                    ' The first searched column starts the query without a leading OR. Every later
+                    ' column is appended with one. Example: with fq = "ab" and columns Name and
+                    ' City, the query becomes [Name] LIKE '%ab%' OR [City] LIKE '%ab%'. The
+                    ' brackets allow column names with spaces, and the % on each side matches the
+                    ' text anywhere in the value.
+                    filterQuery = filterQuery & If(filterQuery = "", "", " OR ") & "[" & colName & "]" & " LIKE " & "'%" & safeFq & "%'"
                 End If
             Next
             ' Lets pending window messages run before the filter is applied, so the form can
