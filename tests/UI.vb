@@ -34,6 +34,9 @@ Public Module UI
     ' is closed and fails the test, so no run hangs.
     Public Sub Run(body As Action(Of TextGrid.frmTextGrid))
         If uiThread Is Nothing Then
+            ' Mono's file dialogs start in the folder of the last run, kept in ~/.mono/mwf_config;
+            ' that run's folder is gone, and a dialog that starts in it opens no file.
+            IO.File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"))
             Dim ready As New ManualResetEvent(False)
             uiThread = New Thread(Sub()
                                       mainForm = TextGrid.My.MyProject.Forms.frmTextGrid
