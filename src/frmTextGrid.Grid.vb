@@ -113,9 +113,7 @@ Partial Public Class frmTextGrid
                     End If
                 Next k
             Next j
-            ' Rows.Count includes the blank new-row line while adding rows is allowed. For
-            ' example, 100 data rows give a Rows.Count of 101 and show as 100.
-            gTotal = dgv.Rows.Count - If(dgv.AllowUserToAddRows, 1, 0)
+            gTotal = DataRowCount()
             ToolStripStatusLabel1.Text = "Showing " & gTotal & " rows"
             ToolStripStatusLabel2.Visible = False
             mnuFileSave.Enabled = True
@@ -160,8 +158,8 @@ Partial Public Class frmTextGrid
                 Next i
                 rowValues.AppendLine()
             End If
-            ' Leaves out the blank new-row line at the end, there only while adding rows is allowed.
-            For i = 0 To dgv.Rows.Count - If(dgv.AllowUserToAddRows, 2, 1)
+            ' Leaves out the blank new-row line at the end.
+            For i = 0 To DataRowCount() - 1
                 For j As Integer = 0 To headers.Count - 1
                     If j > 0 Then rowValues.Append(Delim)
                     ' Cells are looked up by column name in display order, so columns moved on
@@ -194,6 +192,12 @@ Partial Public Class frmTextGrid
         Catch ex As Exception
             Return -1
         End Try
+    End Function
+
+    ' Rows.Count includes the blank new-row line while adding rows is allowed. For example, 100
+    ' data rows give a Rows.Count of 101 and a DataRowCount of 100.
+    Private Function DataRowCount() As Integer
+        Return dgv.Rows.Count - If(dgv.AllowUserToAddRows, 1, 0)
     End Function
 
     Public Sub MakeReadOnly(ByVal b As Boolean)

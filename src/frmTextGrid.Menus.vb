@@ -25,7 +25,7 @@ Partial Public Class frmTextGrid
 
             ' The empty new row, whose cell values are Nothing, is skipped. It is the last grid row
             ' while user row-adding is on.
-            For row As Integer = 0 To dgv.Rows.Count - If(dgv.AllowUserToAddRows, 2, 1)
+            For row As Integer = 0 To DataRowCount() - 1
                 For col As Integer = 0 To dgv.Columns.Count - 1
                     ' The match is case-insensitive and finds the text anywhere in the cell.
                     If InStr(dgv.Rows(row).Cells(col).Value.ToString().ToUpper(), myFind.ToUpper(), CompareMethod.Text) > 0 Then
@@ -75,9 +75,9 @@ Partial Public Class frmTextGrid
             Next
         Next
 
-        ' Subtracting 1 leaves out the trailing new row while adding rows is allowed, as row
-        ' deletion does. The filter and show-all handlers count dv.Count instead.
-        gTotal = dgv.Rows.Count - If(dgv.AllowUserToAddRows, 1, 0)
+        ' The trailing new row is left out, as row deletion does. The filter and show-all
+        ' handlers count dv.Count instead.
+        gTotal = DataRowCount()
         ToolStripStatusLabel1.Text = "Showing " & gTotal & " rows"
     End Sub
 
@@ -275,7 +275,7 @@ Partial Public Class frmTextGrid
                 For Each row As DataGridViewRow In dgv.SelectedRows
                     CType(row.DataBoundItem, DataRowView).Delete()
                 Next
-                gTotal = dgv.Rows.Count - If(dgv.AllowUserToAddRows, 1, 0)
+                gTotal = DataRowCount()
                 SetContentChanged(True)
                 ToolStripStatusLabel1.Text = "Showing " & gTotal & " rows"
             End If
