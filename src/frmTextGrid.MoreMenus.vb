@@ -97,11 +97,16 @@ Partial Public Class frmTextGrid
     End Sub
 
 
+    ' The current grid row's view item holds its table row, however the view is sorted or
+    ' filtered. The new-row line's item is not in dt, and gives -1.
+    Private Function CurrentTableRowIndex() As Integer
+        Return dt.Rows.IndexOf(CType(dgv.CurrentRow.DataBoundItem, DataRowView).Row)
+    End Function
+
     Private Sub mnuRowDuplicate_Click(sender As Object, e As EventArgs) Handles mnuRowDuplicate.Click
         Try
-            ' The current grid row's view item holds its table row, however the view is sorted or
-            ' filtered. The new-row line's item is not in dt, and its index -1 is refused.
-            Dim idx As Integer = dt.Rows.IndexOf(CType(dgv.CurrentRow.DataBoundItem, DataRowView).Row)
+            ' On the new-row line the index -1 is refused.
+            Dim idx As Integer = CurrentTableRowIndex()
             Dim drow As DataRow = dt.Rows(idx)
             ' ImportRow appends the copy at the end of the table, not under the source row.
             dt.ImportRow(drow)
@@ -166,9 +171,9 @@ Partial Public Class frmTextGrid
 
         Try
             Dim row As DataRow = dt.NewRow
-            ' The blank row goes in before the current row's table row, found as duplicate finds
-            ' it, or at the end on the new-row line. Any error is ignored.
-            Dim idx As Integer = dt.Rows.IndexOf(CType(dgv.CurrentRow.DataBoundItem, DataRowView).Row)
+            ' The blank row goes in before the current row's table row, or at the end on the
+            ' new-row line. Any error is ignored.
+            Dim idx As Integer = CurrentTableRowIndex()
             dt.Rows.InsertAt(row, If(idx < 0, dt.Rows.Count, idx))
         Catch ex As Exception
         End Try
