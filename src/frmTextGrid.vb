@@ -92,7 +92,7 @@ Partial Public Class frmTextGrid
 
             ' Quotes in the search text must be doubled inside the filter literal, and the
             ' wildcards * and % and the brackets are taken literally inside brackets
-            Dim safeFq As String = System.Text.RegularExpressions.Regex.Replace(Replace(fq, "'", "''"), "[\[\]*%]", "[$0]")
+            Dim safeFq As String = System.Text.RegularExpressions.Regex.Replace(fq.Replace("'", "''"), "[\[\]*%]", "[$0]")
 
             ' The searched fields come from the grid's columns, not from dt. Only columns present
             ' in dgv are included.

@@ -223,6 +223,9 @@ Public Class EditViewTests
                 search.txtSearch.Text = "os"
                 Assert.Equal("Ann,Cid", Cells(g, 0))
                 Assert.Equal("Showing 2 rows", g.ToolStripStatusLabel1.Text)
+                ' An empty text gives every row back.
+                search.txtSearch.Text = ""
+                Assert.Equal("Showing 5 rows", g.ToolStripStatusLabel1.Text)
                 search.txtSearch.Text = "o'h"
                 Assert.Equal("Eve", Cells(g, 0))
                 search.Close()
