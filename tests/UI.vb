@@ -86,6 +86,9 @@ Public Module UI
                         End Sub)
         uiThread.Join()
         Directory.Delete(folder, True)
+        ' Mono's file dialogs write the folder they last used to mwf_config when the domain ends;
+        ' they forget it here, as that folder is now gone.
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("RemoveClass").Invoke(Nothing, {"FileDialog"})
     End Sub
 
     Private Function Modal() As Form
