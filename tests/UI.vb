@@ -28,6 +28,7 @@ Public Module UI
     Private answered As New HashSet(Of Form)
     ' The run's own files: a file dialog that lists a crowded folder can fail under Xvfb.
     Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "tg" & Guid.NewGuid().ToString("N"))).FullName
+    Private ReadOnly MonoConfig As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config")
 
     ' Runs a test body on the UI thread with the default instance of frmTextGrid, the one the
     ' other forms reach (My.Forms keeps one per thread). A modal window still open after 60 s
@@ -36,7 +37,7 @@ Public Module UI
         If uiThread Is Nothing Then
             ' Mono's file dialogs start in the folder of the last run, kept in ~/.mono/mwf_config;
             ' that run's folder is gone, and a dialog that starts in it opens no file.
-            IO.File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"))
+            IO.File.Delete(MonoConfig)
             Dim ready As New ManualResetEvent(False)
             uiThread = New Thread(Sub()
                                       mainForm = TextGrid.My.MyProject.Forms.frmTextGrid
@@ -86,9 +87,11 @@ Public Module UI
                         End Sub)
         uiThread.Join()
         Directory.Delete(folder, True)
-        ' Mono's file dialogs write the folder they last used to mwf_config when the domain ends;
-        ' they forget it here, as that folder is now gone.
-        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("RemoveClass").Invoke(Nothing, {"FileDialog"})
+        ' Mono's config keeps the folder its file dialogs last used, now gone, and writes it to
+        ' mwf_config when it is finalized as the domain ends: the file is deleted, as at the start,
+        ' and that write is kept from happening.
+        IO.File.Delete(MonoConfig)
+        GC.SuppressFinalize(GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetField("Instance", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
     End Sub
 
     Private Function Modal() As Form
