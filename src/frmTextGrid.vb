@@ -138,8 +138,9 @@ Partial Public Class frmTextGrid
 
     ' Sets the row filter of dt's view, the one the grid shows. Under Mono an empty view takes a
     ' pending row from the grid's new-row line, so the grid is unbound around the change and
-    ' bound again to what it showed.
+    ' bound again to what it showed. A cell's edit ends first: the unbind would read its gone row.
     Private Sub SetRowFilter(filter As String)
+        dgv.EndEdit()
         Dim source As Object = dgv.DataSource
         dv = dt.DefaultView
         If dv.Count = 0 Then dgv.DataSource = Nothing

@@ -179,6 +179,8 @@ Public Class EditViewTests
                 Load(g)
                 g.mnuShowAll.PerformClick()
                 Assert.Equal("Showing 4 rows", g.ToolStripStatusLabel1.Text)
+                g.dgv.CurrentCell = g.dgv(0, 1)
+                g.dgv.BeginEdit(True)
                 Answer("City = 'Nowhere'>OK", "City = = 1>OK", "OK")
                 g.mnuFilter.PerformClick()
                 Pump(ms:=300)
